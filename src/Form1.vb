@@ -5,39 +5,39 @@ Public Class Form1
     Dim oRead As StreamReader
     Dim NazivArh As String
     ''' <summary>
-    ''' Rewrites the whole file from A on each call, so the file always matches the full pane text.
-    ''' NazivArh and A must be set before calling.
+    ''' Rewrites the whole file from SadrzajArh on each call, so the file always matches the full pane text.
+    ''' NazivArh and SadrzajArh must be set before calling.
     ''' </summary>
     Private Sub Write()
         oWrite = New StreamWriter("C:\" + NazivArh + ".rtf")
-        oWrite.WriteLine(A)
+        oWrite.WriteLine(SadrzajArh)
         oWrite.Close()
     End Sub
 
 
-    Dim A
+    Dim SadrzajArh
 
     Private Sub FileSystemWatcher1_Changed(ByVal sender As System.Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Changed
         ' Events reach this handler on the UI thread because the watcher's SynchronizingObject is
-        ' the form, so the handlers run one at a time and the shared fields NazivArh and A are not
+        ' the form, so the handlers run one at a time and the shared fields NazivArh and SadrzajArh are not
         ' interleaved.
         RichTextBox1.AppendText(e.ChangeType.ToString + ", " + Format(Now, "dd/MM/yyyy HH:mm") + Space(1) + e.FullPath + vbNewLine)
         NazivArh = "ChangedFi"
-        A = RichTextBox1.Text
+        SadrzajArh = RichTextBox1.Text
         Write()
     End Sub
 
     Private Sub FileSystemWatcher1_Created(ByVal sender As System.Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Created
         RichTextBox2.AppendText(e.ChangeType.ToString + ", " + Format(Now, "dd/MM/yyyy HH:mm") + Space(1) + e.FullPath + vbNewLine)
         NazivArh = "CreateFi"
-        A = RichTextBox2.Text
+        SadrzajArh = RichTextBox2.Text
         Write()
     End Sub
 
     Private Sub FileSystemWatcher1_Deleted(ByVal sender As System.Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Deleted
         RichTextBox3.AppendText(e.ChangeType.ToString + ", " + Format(Now, "dd/MM/yyyy HH:mm") + Space(1) + e.FullPath + vbNewLine)
         NazivArh = "DeleteFi"
-        A = RichTextBox3.Text
+        SadrzajArh = RichTextBox3.Text
         Write()
     End Sub
 
@@ -45,7 +45,7 @@ Public Class Form1
         ' Only the new path is logged.
         RichTextBox4.AppendText(e.ChangeType.ToString + ", " + Format(Now, "dd/MM/yyyy HH:mm") + Space(1) + e.FullPath + vbNewLine)
         NazivArh = "RenameFi"
-        A = RichTextBox4.Text
+        SadrzajArh = RichTextBox4.Text
         Write()
     End Sub
 
