@@ -54,11 +54,9 @@ Public Class Form1
     ''' </summary>
     Private Sub ExportToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToolStripMenuItem1.Click
         Dim b As StreamWriter
-        Dim T
         Dim oRead As StreamReader
         b = New StreamWriter("C:\sample.rtf")
-        T = RichTextBox1.Text
-        b.Write(T)
+        b.Write(RichTextBox1.Text)
         b.Close()
 
     End Sub
