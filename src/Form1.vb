@@ -53,11 +53,11 @@ Public Class Form1
     ''' Exports only the changed-files pane, overwriting C:\sample.rtf each time.
     ''' </summary>
     Private Sub ExportToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToolStripMenuItem1.Click
-        Dim b As StreamWriter
+        Dim oWriteExport As StreamWriter
         Dim oRead As StreamReader
-        b = New StreamWriter("C:\sample.rtf")
-        b.Write(RichTextBox1.Text)
-        b.Close()
+        oWriteExport = New StreamWriter("C:\sample.rtf")
+        oWriteExport.Write(RichTextBox1.Text)
+        oWriteExport.Close()
 
     End Sub
 
